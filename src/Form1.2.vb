@@ -10,7 +10,7 @@ Partial Public Class Form1
     Dim giNowReceivedFlag As Integer = 0    '設定読込・書込中は 1
     Dim giNowFormLoadingFlag As Integer = 1    'フォームを開いてすぐは 1
 
-    Dim gHWFirmwareNo As Integer = 0 'Flatshifter の内部ファームウェアNumber
+    Friend gHWFirmwareNo As Integer = 0 'Flatshifter の内部ファームウェアNumber
 
     Dim gNeedCheckChangingValueFlag As Boolean = True  '値の変更チェックを行うか。通常は True、装置から読込中は False
 
@@ -24,8 +24,8 @@ Partial Public Class Form1
     Dim gLastcmbOnOutputOrderMinus As Integer = 0  '古い選択値を記録
     Dim gLastcmbOnOutputOrderPlus As Integer = 0
 
-    Dim gOSVersion As Integer = 0       '33275.3.5
-    Dim gUSBResetMode As Byte = 0    '32929.2.27 0 ならソフト初期化 1 なら USB RESET
+    Friend gOSVersion As Integer = 0       '33275.3.5
+    Friend gUSBResetMode As Byte = 0    '32929.2.27 0 ならソフト初期化 1 なら USB RESET
 #End Region
 
 #Region "初期化"

@@ -1,0 +1,144 @@
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' One start of the program, as a user starts it: its entry point runs on a thread of its own, and
+''' its main window is that thread's default instance Form1. Tests act on the window through Invoke;
+''' what opens a modal dialog is started with Begin, and the dialog is then answered.
+''' </summary>
+Friend NotInheritable Class RunningProgram
+    Implements IDisposable
+
+    Private ReadOnly gThread As Thread
+    Friend ReadOnly Window As Form1
+
+    Friend Sub New()
+        gThread = New Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
+        gThread.SetApartmentState(ApartmentState.STA)
+        gThread.IsBackground = True
+        gThread.Start()
+        Window = WaitFor(Function() Application.OpenForms.OfType(Of Form1)().FirstOrDefault(Function(f) f.IsHandleCreated))
+        Run(Sub() Application.DoEvents())
+    End Sub
+
+    Friend Sub Run(action As Action)
+        Window.Invoke(action)
+    End Sub
+
+    Friend Function Run(Of T)(query As Func(Of T)) As T
+        Return CType(Window.Invoke(query), T)
+    End Function
+
+    ''' <summary>Starts what will wait in a modal dialog; Finish waits for it to end.</summary>
+    Friend Function Begin(action As Action) As IAsyncResult
+        Return Window.BeginInvoke(action)
+    End Function
+
+    Friend Sub Finish(started As IAsyncResult)
+        Window.EndInvoke(started)
+    End Sub
+
+    ''' <summary>Waits for a message box, closes it with the given button and returns its text.</summary>
+    Friend Function Answer(Optional button As DialogResult = DialogResult.OK) As String
+        Return WaitFor(Function() Run(Function()
+                                          Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)
+                                          If box Is Nothing Then Return Nothing
+                                          Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
+                                          box.DialogResult = button
+                                          Return text
+                                      End Function))
+    End Function
+
+    ''' <summary>Waits for a file dialog, types the path as its file name and presses its OK button.</summary>
+    Friend Sub ChooseFile(dialog As FileDialog, path As String)
+        Dim field = Function(name As String) dialog.GetType().BaseType.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim dialogForm As Form = CType(GetType(CommonDialog).GetField("form", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog), Form)
+        WaitFor(Function() Run(Function() dialogForm.Visible))
+        Run(Sub()
+                CType(field("fileNameComboBox").GetValue(dialog), ComboBox).Text = path
+                CType(field("openSaveButton").GetValue(dialog), Button).PerformClick()
+            End Sub)
+    End Sub
+
+    ''' <summary>Waits for an open window of type T.</summary>
+    Friend Function Dialog(Of T As Form)() As T
+        Return WaitFor(Function() Run(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)))
+    End Function
+
+    ''' <summary>Asks the same until it answers something other than Nothing or False (10 s at most).</summary>
+    Friend Shared Function WaitFor(Of T)(query As Func(Of T)) As T
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
+        Do
+            Try
+                Dim answer As T = query()
+                If answer IsNot Nothing AndAlso Not answer.Equals(False) Then Return answer
+            Catch ex As InvalidOperationException
+                'a collection changed on the program's thread while it was read
+            End Try
+            If DateTime.Now > deadline Then Throw New TimeoutException("Nothing came")
+            Thread.Sleep(50)
+        Loop
+    End Function
+
+    ''' <summary>Leaves the program, saying OK to a question about unsaved changes.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If gThread.IsAlive Then Begin(Sub() Window.Close())
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
+        Do While gThread.IsAlive AndAlso DateTime.Now < deadline
+            Try
+                Run(Sub()
+                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                            box.DialogResult = DialogResult.OK
+                        Next
+                    End Sub)
+            Catch ex As Exception
+                'the window is gone
+            End Try
+            gThread.Join(100)
+        Loop
+    End Sub
+
+End Class
+
+''' <summary>
+''' A serial port at /dev/ttyACM0 made by socat, with the unit's stand-in, or nothing, behind it.
+''' </summary>
+Friend NotInheritable Class PluggedPort
+    Implements IDisposable
+
+    Friend Const Link As String = "/dev/ttyACM0"
+    Private ReadOnly gSocat As Process
+
+    Private Sub New(command As String, arguments As String)
+        gSocat = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False})
+        RunningProgram.WaitFor(Function() File.Exists(Link))
+    End Sub
+
+    ''' <summary>The unit's stand-in, through the script that plugs it in.</summary>
+    Friend Shared Function Unit(Optional firmware As Integer = 15, Optional faultBits As Integer = 0) As PluggedPort
+        Return New PluggedPort("sh", String.Join(" ", Path.Combine(Root, "stubs", "plug-device.sh"), Link, firmware, faultBits))
+    End Function
+
+    ''' <summary>A port with nothing that answers behind it.</summary>
+    Friend Shared Function Silent() As PluggedPort
+        Return New PluggedPort("socat", "PTY,raw,echo=0,link=" & Link & " SYSTEM:""cat >/dev/null""")
+    End Function
+
+    Private Shared ReadOnly Property Root As String
+        Get
+            Dim folder As String = Path.GetDirectoryName(GetType(PluggedPort).Assembly.Location)
+            Do Until File.Exists(Path.Combine(folder, "stubs", "plug-device.sh"))
+                folder = Path.GetDirectoryName(folder)
+            Loop
+            Return folder
+        End Get
+    End Property
+
+    ''' <summary>Unplugs it: socat ends and takes its link away.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Process.Start("kill", "-TERM " & gSocat.Id).WaitForExit()
+        gSocat.WaitForExit(5000)
+        If File.Exists(Link) OrElse New FileInfo(Link).Exists Then File.Delete(Link)
+    End Sub
+
+End Class
