@@ -62,7 +62,11 @@ Friend NotInheritable Class RunningProgram
 
     ''' <summary>Waits for an open window of type T.</summary>
     Friend Function Dialog(Of T As Form)() As T
-        Return WaitFor(Function() Run(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)))
+        Return CType(Dialog(GetType(T)), T)
+    End Function
+
+    Private Function Dialog(type As Type) As Form
+        Return WaitFor(Function() Run(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso type.IsInstanceOfType(f))))
     End Function
 
     ''' <summary>Asks the same until it answers something other than Nothing or False (10 s at most).</summary>
@@ -142,3 +146,44 @@ Friend NotInheritable Class PluggedPort
     End Sub
 
 End Class
+
+''' <summary>What a user sees of the settings in the window, and a way to type them all in.</summary>
+Friend Module Settings
+
+    ''' <summary>Every number and every choice in the window, by control name.</summary>
+    Friend Function Snapshot(window As Form) As Dictionary(Of String, Decimal)
+        Dim values As New Dictionary(Of String, Decimal)
+        For Each control As Control In AllControls(window)
+            If TypeOf control Is NumericUpDown Then values(control.Name) = CType(control, NumericUpDown).Value
+            If TypeOf control Is ComboBox Then values(control.Name) = CType(control, ComboBox).SelectedIndex
+        Next
+        Return values
+    End Function
+
+    ''' <summary>
+    ''' Sets every number to the given share of its range and every choice to the same share of its
+    ''' list, so two shares give two different sets of settings.
+    ''' </summary>
+    Friend Sub Fill(window As Form, share As Decimal)
+        For Each control As Control In AllControls(window)
+            If TypeOf control Is NumericUpDown Then
+                Dim number = CType(control, NumericUpDown)
+                number.Value = Math.Round(number.Minimum + share * (number.Maximum - number.Minimum))
+            End If
+            If TypeOf control Is ComboBox Then
+                Dim list = CType(control, ComboBox)
+                list.SelectedIndex = CInt(Math.Round(share * (list.Items.Count - 1)))
+            End If
+        Next
+    End Sub
+
+    Private Iterator Function AllControls(parent As Control) As IEnumerable(Of Control)
+        For Each child As Control In parent.Controls
+            Yield child
+            For Each grandChild As Control In AllControls(child)
+                Yield grandChild
+            Next
+        Next
+    End Function
+
+End Module
