@@ -49,7 +49,7 @@ Partial Public Class Form1
                 numOnRecognitionCountMinus.Value = maBinaryArray(32)
                 cmbOnOutputOrderMinus.SelectedIndex = maBinaryArray(33)
                 numOnTimeMinus.Value = (CLng(maBinaryArray(34)) << 8) + CLng(maBinaryArray(35))  '0.1s
-                numOnRecognitionCountMinus.Value = (CLng(maBinaryArray(36)) << 8) + CLng(maBinaryArray(37))  '0.1s
+                numIgnoreTimeMinus.Value = (CLng(maBinaryArray(36)) << 8) + CLng(maBinaryArray(37))  '0.1s
                 cmbUseThrottleFlagMinus.SelectedIndex = maBinaryArray(38)
                 numThrottlePercentMinus.Value = CInt(maBinaryArray(39))
                 cmbThrottleDirectionMinus.SelectedIndex = CInt(maBinaryArray(40))
@@ -68,7 +68,7 @@ Partial Public Class Form1
                 numOnRecognitionCountPlus.Value = maBinaryArray(offsetPlus + 32) '62
                 cmbOnOutputOrderPlus.SelectedIndex = maBinaryArray(offsetPlus + 33) '63
                 numOnTimePlus.Value = (CLng(maBinaryArray(offsetPlus + 34)) << 8) + CLng(maBinaryArray(offsetPlus + 35))  '64-65  '0.1s
-                numOnRecognitionCountPlus.Value = (CLng(maBinaryArray(offsetPlus + 36)) << 8) + CLng(maBinaryArray(offsetPlus + 37))  '66-67 '0.1s
+                numIgnoreTimePlus.Value = (CLng(maBinaryArray(offsetPlus + 36)) << 8) + CLng(maBinaryArray(offsetPlus + 37))  '66-67 '0.1s
                 cmbUseThrottleFlagPlus.SelectedIndex = maBinaryArray(offsetPlus + 38) '68
                 numThrottlePercentPlus.Value = CInt(maBinaryArray(offsetPlus + 39))  '69
                 cmbThrottleDirectionPlus.SelectedIndex = CInt(maBinaryArray(offsetPlus + 40)) '70
@@ -195,7 +195,7 @@ Partial Public Class Form1
         aValue = CInt(numOnTimeMinus.Value)
         outputData(34) = CByte(aValue >> 8 And &HFF)
         outputData(35) = CByte(aValue And &HFF)
-        aValue = CInt(numOnRecognitionCountMinus.Value)
+        aValue = CInt(numIgnoreTimeMinus.Value)
         outputData(36) = CByte(aValue >> 8 And &HFF)
         outputData(37) = CByte(aValue And &HFF)
         outputData(38) = CByte(cmbUseThrottleFlagMinus.SelectedIndex)
@@ -220,7 +220,7 @@ Partial Public Class Form1
         aValue = CInt(numOnTimePlus.Value)
         outputData(34 + offsetPlus) = CByte(aValue >> 8 And &HFF)
         outputData(35 + offsetPlus) = CByte(aValue And &HFF)
-        aValue = CInt(numOnRecognitionCountPlus.Value)
+        aValue = CInt(numIgnoreTimePlus.Value)
         outputData(36 + offsetPlus) = CByte(aValue >> 8 And &HFF)
         outputData(37 + offsetPlus) = CByte(aValue And &HFF)
         outputData(38 + offsetPlus) = CByte(cmbUseThrottleFlagPlus.SelectedIndex)

@@ -22,11 +22,11 @@ Friend NotInheritable Class RunningProgram
     End Sub
 
     Friend Sub Run(action As Action)
-        Window.Invoke(action)
+        Finish(Begin(action))
     End Sub
 
     Friend Function Run(Of T)(query As Func(Of T)) As T
-        Return CType(Window.Invoke(query), T)
+        Return CType(Finish(Window.BeginInvoke(query)), T)
     End Function
 
     ''' <summary>Starts what will wait in a modal dialog; Finish waits for it to end.</summary>
@@ -34,9 +34,10 @@ Friend NotInheritable Class RunningProgram
         Return Window.BeginInvoke(action)
     End Function
 
-    Friend Sub Finish(started As IAsyncResult)
-        Window.EndInvoke(started)
-    End Sub
+    Friend Function Finish(started As IAsyncResult) As Object
+        If Not started.AsyncWaitHandle.WaitOne(20000) Then Throw New TimeoutException("It did not end")
+        Return Window.EndInvoke(started)
+    End Function
 
     ''' <summary>Waits for a message box, closes it with the given button and returns its text.</summary>
     Friend Function Answer(Optional button As DialogResult = DialogResult.OK) As String
