@@ -4,9 +4,7 @@ Public Class DeviceTests
     Public Sub ConnectingToABlankUnitSaysSoAndOpensTheSettings()
         Using unit = PluggedPort.Unit(), program As New RunningProgram()
             Dim window As Form1 = program.Window
-            Dim connecting = program.Begin(Sub() window.接続RToolStripMenuItem.PerformClick())
-            Assert.StartsWith("Flatshifterは出荷初期状態です", program.Answer())
-            program.Finish(connecting)
+            Assert.StartsWith("Flatshifterは出荷初期状態です", program.Connect())
             program.Run(Sub()
                             Assert.True(window.gbSwitchingMinus.Enabled)
                             Assert.True(window.gbAnalogOutput.Enabled)
@@ -20,9 +18,7 @@ Public Class DeviceTests
     Public Sub WrittenSettingsAreCommittedAndReadBack()
         Using unit = PluggedPort.Unit(), program As New RunningProgram()
             Dim window As Form1 = program.Window
-            Dim connecting = program.Begin(Sub() window.接続RToolStripMenuItem.PerformClick())
-            program.Answer()
-            program.Finish(connecting)
+            program.Connect()
             Dim written = program.Run(Function()
                                           Fill(window, 0.8D)
                                           Return Snapshot(window)
@@ -34,9 +30,7 @@ Public Class DeviceTests
             Assert.Equal("Flatshifter Connector", program.Run(Function() window.Text))
 
             program.Run(Sub() Fill(window, 0.3D))
-            connecting = program.Begin(Sub() window.接続RToolStripMenuItem.PerformClick())
-            Assert.Equal("設定値を読み込みました", program.Answer())
-            program.Finish(connecting)
+            Assert.Equal("設定値を読み込みました", program.Connect())
             Assert.Equal(written, program.Run(Function() Snapshot(window)))
         End Using
     End Sub
@@ -46,9 +40,7 @@ Public Class DeviceTests
         Dim unit = PluggedPort.Unit(15)
         Using program As New RunningProgram()
             Dim window As Form1 = program.Window
-            Dim connecting = program.Begin(Sub() window.接続RToolStripMenuItem.PerformClick())
-            program.Answer()
-            program.Finish(connecting)
+            program.Connect()
             program.Run(Sub()
                             window.cmbOutputPortMinus.SelectedIndex = 1
                             window.cmbOnOutputOrderMinus.SelectedIndex = 2
@@ -67,9 +59,7 @@ Public Class DeviceTests
             Assert.StartsWith("外部入力拡張 を使用するには", program.Answer())
             program.Finish(writing)
 
-            connecting = program.Begin(Sub() window.接続RToolStripMenuItem.PerformClick())
-            Assert.StartsWith("Flatshifterは出荷初期状態です", program.Answer())
-            program.Finish(connecting)
+            Assert.StartsWith("Flatshifterは出荷初期状態です", program.Connect())
         End Using
         unit.Dispose()
     End Sub
@@ -78,14 +68,9 @@ Public Class DeviceTests
     Public Sub ConnectingWithoutAUnitSaysWhatIsMissing()
         Using program As New RunningProgram()
             Dim window As Form1 = program.Window
-            Dim connecting = program.Begin(Sub() window.接続RToolStripMenuItem.PerformClick())
-            Assert.StartsWith("通信ポートが見つかりません", program.Answer())
-            program.Finish(connecting)
-
+            Assert.StartsWith("通信ポートが見つかりません", program.Connect())
             Using port = PluggedPort.Silent()
-                connecting = program.Begin(Sub() window.接続RToolStripMenuItem.PerformClick())
-                Assert.StartsWith("通信できません", program.Answer())
-                program.Finish(connecting)
+                Assert.StartsWith("通信できません", program.Connect())
             End Using
             Assert.False(program.Run(Function() window.gbSwitchingMinus.Enabled))
         End Using
@@ -102,9 +87,7 @@ Public Class DeviceTests
         End Using
         Using unit = PluggedPort.Unit(15, 2), program As New RunningProgram()
             Dim window As Form1 = program.Window
-            Dim connecting = program.Begin(Sub() window.接続RToolStripMenuItem.PerformClick())
-            Assert.StartsWith("この装置に保存されている設定データは壊れています", program.Answer())
-            program.Finish(connecting)
+            Assert.StartsWith("この装置に保存されている設定データは壊れています", program.Connect())
             Assert.True(program.Run(Function() window.書込WToolStripMenuItem.Enabled))
         End Using
     End Sub
@@ -122,9 +105,7 @@ Public Class DeviceTests
                             Return labels
                         End Function
             Assert.Equal("NA NA", shown())
-            Dim connecting = program.Begin(Sub() window.接続RToolStripMenuItem.PerformClick())
-            program.Answer()
-            program.Finish(connecting)
+            program.Connect()
             Assert.Equal("14 " & PluggedPort.Link, shown())
         End Using
     End Sub

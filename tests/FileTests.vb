@@ -20,12 +20,6 @@ Public Class FileTests
         Directory.Delete(gFolder, True)
     End Sub
 
-    Private Sub Connect()
-        Dim connecting = gProgram.Begin(Sub() gWindow.接続RToolStripMenuItem.PerformClick())
-        gProgram.Answer()
-        gProgram.Finish(connecting)
-    End Sub
-
     Private Sub Choose(item As ToolStripMenuItem, dialog As FileDialog, name As String)
         Dim choosing = gProgram.Begin(Sub() item.PerformClick())
         gProgram.ChooseFile(dialog, Path.Combine(gFolder, name))
@@ -34,7 +28,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub SavedSettingsComeBackWhenTheFileIsOpened()
-        Connect()
+        gProgram.Connect()
         Dim saved = gProgram.Run(Function()
                                      Fill(gWindow, 0.8D)
                                      Return Snapshot(gWindow)
@@ -54,7 +48,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub SaveAsWritesTheNewNameAndLaterSavesGoThere()
-        Connect()
+        gProgram.Connect()
         Choose(gWindow.上書き保存SToolStripMenuItem, gWindow.SaveFileDialog1, "a.qcf")
         Choose(gWindow.名前をつけて保存AToolStripMenuItem, gWindow.SaveFileDialog1, "b.qcf")
         Assert.Equal("Flatshifter Connector - b.qcf", gProgram.Run(Function() gWindow.Text))
@@ -72,7 +66,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub AFileNotForThisProductOrOutOfRangeIsRefused()
-        Connect()
+        gProgram.Connect()
         Choose(gWindow.上書き保存SToolStripMenuItem, gWindow.SaveFileDialog1, "good.qcf")
         Dim good = File.ReadAllBytes(Path.Combine(gFolder, "good.qcf"))
         Dim before = gProgram.Run(Function() Snapshot(gWindow))

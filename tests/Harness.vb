@@ -39,6 +39,14 @@ Friend NotInheritable Class RunningProgram
         Return Window.EndInvoke(started)
     End Function
 
+    ''' <summary>通信 → 接続, returning the message it ends with.</summary>
+    Friend Function Connect() As String
+        Dim connecting = Begin(Sub() Window.接続RToolStripMenuItem.PerformClick())
+        Dim message As String = Answer()
+        Finish(connecting)
+        Return message
+    End Function
+
     ''' <summary>Waits for a message box, closes it with the given button and returns its text.</summary>
     Friend Function Answer(Optional button As DialogResult = DialogResult.OK) As String
         Return WaitFor(Function() Run(Function()

@@ -80,7 +80,7 @@ Module Program
     ''' Live readings follow one slow triangle sweep from 0 to 1 and back, every 4 seconds.
     ''' </summary>
     Function Sweep() As Double
-        Dim phase As Double = (Environment.TickCount And Integer.MaxValue) Mod 4000 / 2000.0
+        Dim phase As Double = ((Environment.TickCount And Integer.MaxValue) Mod 4000) / 2000.0
         Return If(phase <= 1, phase, 2 - phase)
     End Function
 
