@@ -354,7 +354,7 @@ Public Class CheckRunning
 
             If result = System.Windows.Forms.DialogResult.Cancel Then
                 ' "CANCELボタンが押されたとき
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
             Else
                 ' "something different "押された

@@ -136,6 +136,8 @@ Public Class InitPressure
         Dim messageWait As New MessageWait()
 
         Cursor.Current = Cursors.WaitCursor
+        messageWait.Show(Me)
+        messageWait.Refresh()
 
         Timer1.Enabled = False
         System.Threading.Thread.Sleep(Timer1.Interval)  '処理中にタイマーが割り込みしないように
@@ -157,7 +159,8 @@ Public Class InitPressure
                 Form1.SerialPort1.Dispose()
 
                 If (MessageBox.Show(USB_STOLE_MESSAGE, "通信異常", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error) = Windows.Forms.DialogResult.Cancel) Then
-                    Me.Dispose()
+                    messageWait.Close()
+                    Me.Close()
                     Return
                 End If
 
@@ -166,6 +169,7 @@ Public Class InitPressure
 
             _gPressureSum += _gPressureNow
         Next
+        messageWait.Close()
 
         ' CInt rounds half to even, so a sum of 1005 gives 100 and 1015 gives 102.
         _gPressureNutoral = CInt(_gPressureSum / 10)
@@ -200,7 +204,7 @@ Public Class InitPressure
 
         For i = 0 To 4 Step 1
             _gPressureNow = GetPressureNowAD()
-            If (_gPressureNow <> 3) Then
+            If (_gPressureNow <> -3) Then
                 Exit For
             End If
         Next
@@ -269,7 +273,7 @@ Public Class InitPressure
             End If
 
             If result = Windows.Forms.DialogResult.Cancel Then
-                Me.Dispose()
+                Me.Close()
                 Return
             End If
 

@@ -140,7 +140,7 @@ Public Class InitThrottle
         result = MessageBox.Show(USB_STOLE_MESSAGE, "通信異常", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error)
       End If
       If result = DialogResult.Cancel Then
-        Me.Dispose()
+        Me.Close()
         Return
       Else
         iRet = Form1.AutoOpeningComPort(False)

@@ -1,7 +1,7 @@
 Public Class DialogTests
     Implements IDisposable
 
-    Private ReadOnly gUnit As PluggedPort = PluggedPort.Unit()
+    Private gUnit As PluggedPort = PluggedPort.Unit()
     Private ReadOnly gProgram As New RunningProgram()
     Private ReadOnly gWindow As Form1 = gProgram.Window
 
@@ -25,7 +25,10 @@ Public Class DialogTests
         Dim firstReading = RunningProgram.WaitFor(Function() If(Read(dialog.lblPressureNowAD) <> "0", Read(dialog.lblPressureNowAD), Nothing))
         RunningProgram.WaitFor(Function() Read(dialog.lblPressureNowAD) <> firstReading)
 
-        gProgram.Run(Sub() dialog.btnSetNutoral.PerformClick())
+        Dim measuring = gProgram.Begin(Sub() dialog.btnSetNutoral.PerformClick())
+        RunningProgram.WaitFor(Function() Application.OpenForms.OfType(Of MessageWait)().Any(Function(f) f.Visible))
+        gProgram.Finish(measuring)
+        Assert.Empty(gProgram.Run(Function() Application.OpenForms.OfType(Of MessageWait)().ToList()))
         Dim neutral = CInt(Read(dialog.lblPressureNutoralAD))
         Assert.InRange(neutral, 8100000, 8500000)
         RunningProgram.WaitFor(Function() Read(dialog.lblPressureWidthMinAD) <> "0" OrElse Read(dialog.lblPressureWidthMaxAD) <> "0")
@@ -111,6 +114,28 @@ Public Class DialogTests
         gProgram.Run(Sub() dialog.btnOK.PerformClick())
         gProgram.Finish(checking)
         Assert.False(gProgram.Run(Function() gWindow.SerialPort1.IsConnected))
+    End Sub
+
+    <Fact>
+    Public Sub WhenTheUnitGoesAwayTheDialogAsksRetryReconnectsAndCancelCloses()
+        Dim checking = gProgram.Begin(Sub() gWindow.内部値確認ToolStripMenuItem.PerformClick())
+        Dim dialog = gProgram.Dialog(Of CheckRunning)()
+        RunningProgram.WaitFor(Function() Read(dialog.lblThrottleNow) <> "NA")
+
+        gUnit.Dispose()
+        Assert.StartsWith("停止しました。USBケーブルをPCから抜き差しし", gProgram.WaitForMessage())
+        gUnit = PluggedPort.Unit()
+        gProgram.Answer(DialogResult.Retry)
+        Dim lastReading = Read(dialog.lblThrottleNow)
+        RunningProgram.WaitFor(Function() Read(dialog.lblThrottleNow) <> lastReading)
+
+        gUnit.Dispose()
+        gProgram.Answer(DialogResult.Cancel)
+        gProgram.Finish(checking)
+        gProgram.Run(Sub()
+                         Assert.False(gWindow.SerialPort1.IsConnected)
+                         Assert.True(gWindow.Enabled)
+                     End Sub)
     End Sub
 
 End Class

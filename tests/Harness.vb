@@ -13,11 +13,12 @@ Friend NotInheritable Class RunningProgram
     Friend ReadOnly Window As Form1
 
     Friend Sub New()
+        Dim earlier = Application.OpenForms.OfType(Of Form1)().ToList()
         gThread = New Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
         gThread.SetApartmentState(ApartmentState.STA)
         gThread.IsBackground = True
         gThread.Start()
-        Window = WaitFor(Function() Application.OpenForms.OfType(Of Form1)().FirstOrDefault(Function(f) f.IsHandleCreated))
+        Window = WaitFor(Function() Application.OpenForms.OfType(Of Form1)().FirstOrDefault(Function(f) f.IsHandleCreated AndAlso Not earlier.Contains(f)))
         Run(Sub() Application.DoEvents())
     End Sub
 
@@ -50,12 +51,24 @@ Friend NotInheritable Class RunningProgram
     ''' <summary>Waits for a message box, closes it with the given button and returns its text.</summary>
     Friend Function Answer(Optional button As DialogResult = DialogResult.OK) As String
         Return WaitFor(Function() Run(Function()
-                                          Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)
+                                          Dim box As Form = MessageBox()
                                           If box Is Nothing Then Return Nothing
-                                          Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
                                           box.DialogResult = button
-                                          Return text
+                                          Return MessageText(box)
                                       End Function))
+    End Function
+
+    ''' <summary>Waits for a message box and returns its text, leaving it open.</summary>
+    Friend Function WaitForMessage() As String
+        Return WaitFor(Function() Run(Function() If(MessageBox() Is Nothing, Nothing, MessageText(MessageBox()))))
+    End Function
+
+    Private Shared Function MessageBox() As Form
+        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)
+    End Function
+
+    Private Shared Function MessageText(box As Form) As String
+        Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
     End Function
 
     ''' <summary>Waits for a file dialog, types the path as its file name and presses its OK button.</summary>
@@ -103,12 +116,16 @@ Friend NotInheritable Class RunningProgram
                         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
                             box.DialogResult = DialogResult.OK
                         Next
+                        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                            dialog.Close()
+                        Next
                     End Sub)
             Catch ex As Exception
                 'the window is gone
             End Try
             gThread.Join(100)
         Loop
+        If gThread.IsAlive Then Throw New TimeoutException("The program did not end")
     End Sub
 
 End Class
@@ -149,7 +166,7 @@ Friend NotInheritable Class PluggedPort
 
     ''' <summary>Unplugs it: socat ends and takes its link away.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        Process.Start("kill", "-TERM " & gSocat.Id).WaitForExit()
+        If Not gSocat.HasExited Then Process.Start("kill", "-TERM " & gSocat.Id).WaitForExit()
         gSocat.WaitForExit(5000)
         If File.Exists(Link) OrElse New FileInfo(Link).Exists Then File.Delete(Link)
     End Sub
