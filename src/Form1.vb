@@ -80,9 +80,9 @@ Partial Public Class Form1
         If Me.gNeedCheckChangingValueFlag = True Then
             gChangedValueFlag = True
 
-            ' Test for " *" first, so repeated edits call SetFormTitle only while the title does
+            ' Test for " [更新]" first, so repeated edits call SetFormTitle only while the title does
             ' not yet carry the marker.
-            If Me.Text.IndexOf(" *") < 0 Then
+            If Me.Text.IndexOf(" [更新]") < 0 Then
                 ''すでに「＊」が付加されているかのチェック
                 SetFormTitle()
             End If

@@ -111,6 +111,12 @@ Public Class DialogTests
                          Assert.Equal(dialog.lblThrottleNow.Text, dialog.lblThrottleMax.Text)
                          Assert.Equal(dialog.lblExVoltNow.Text, dialog.lblExVoltMax.Text)
                      End Sub)
+        RunningProgram.WaitFor(Function() Read(dialog.lblThrottleMin) <> Read(dialog.lblThrottleMax))
+        gProgram.Run(Sub()
+                         GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dialog, {New KeyEventArgs(Keys.Control Or Keys.X)})
+                         Assert.Equal(dialog.lblThrottleNow.Text, dialog.lblThrottleMin.Text)
+                         Assert.Equal(dialog.lblThrottleNow.Text, dialog.lblThrottleMax.Text)
+                     End Sub)
         gProgram.Run(Sub() dialog.btnOK.PerformClick())
         gProgram.Finish(checking)
         Assert.False(gProgram.Run(Function() gWindow.SerialPort1.IsConnected))
@@ -136,6 +142,21 @@ Public Class DialogTests
                          Assert.False(gWindow.SerialPort1.IsConnected)
                          Assert.True(gWindow.Enabled)
                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WhenTheUnitGoesAwayACalibrationDialogAsksAndCancelClosesIt()
+        For Each calibration In {New With {.Button = gWindow.btnPressureSettingSupport, .Dialog = GetType(InitPressure)},
+                                 New With {.Button = gWindow.btnThrottleSettingSupport, .Dialog = GetType(InitThrottle)}}
+            Dim calibrating = gProgram.Begin(Sub() calibration.Button.PerformClick())
+            Dim dialog = gProgram.Dialog(calibration.Dialog)
+            Thread.Sleep(300)
+            gUnit.Dispose()
+            Assert.StartsWith("停止しました。USBケーブルをPCから抜き差しし", gProgram.Answer(DialogResult.Cancel))
+            gProgram.Finish(calibrating)
+            Assert.True(gProgram.Run(Function() gWindow.Enabled AndAlso Not dialog.Visible))
+            gUnit = PluggedPort.Unit()
+        Next
     End Sub
 
 End Class

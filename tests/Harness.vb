@@ -87,7 +87,7 @@ Friend NotInheritable Class RunningProgram
         Return CType(Dialog(GetType(T)), T)
     End Function
 
-    Private Function Dialog(type As Type) As Form
+    Friend Function Dialog(type As Type) As Form
         Return WaitFor(Function() Run(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso type.IsInstanceOfType(f))))
     End Function
 
@@ -104,6 +104,11 @@ Friend NotInheritable Class RunningProgram
             If DateTime.Now > deadline Then Throw New TimeoutException("Nothing came")
             Thread.Sleep(50)
         Loop
+    End Function
+
+    ''' <summary>Whether the program has ended (waiting 10 s at most).</summary>
+    Friend Function Ended() As Boolean
+        Return gThread.Join(10000)
     End Function
 
     ''' <summary>Leaves the program, saying OK to a question about unsaved changes.</summary>
