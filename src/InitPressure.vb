@@ -136,11 +136,11 @@ Public Class InitPressure
         Dim messageWait As New MessageWait()
 
         Cursor.Current = Cursors.WaitCursor
-        messageWait.Show(Me)
-        messageWait.Refresh()
 
         Timer1.Enabled = False
         System.Threading.Thread.Sleep(Timer1.Interval)  '処理中にタイマーが割り込みしないように
+        messageWait.Show(Me)
+        Application.DoEvents()
 
         '10回分測定
         For i = 1 To 10 Step 1
