@@ -264,19 +264,7 @@ Public Class SerialPort
     ''' What has arrived so far, without waiting.
     ''' </summary>
     Public Function ReadBuffer() As Byte()
-        If Not IsConnected Then
-            Throw New IOException("The port is not open")
-        End If
-        Dim received As New List(Of Byte)
-        Dim chunk(255) As Byte
-        Do While WaitForInput(0)
-            Dim n As Integer = CInt(read(gFd, chunk, New IntPtr(chunk.Length)))
-            If n <= 0 Then
-                Exit Do
-            End If
-            received.AddRange(chunk.Take(n))
-        Loop
-        Return received.ToArray()
+        Return ReadBytes(4096, 0)
     End Function
 
     Private Function WaitForInput(timeoutMs As Integer) As Boolean
