@@ -37,31 +37,30 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub Firmware13AndLowerRefuseSingleShotOutputAndExtensionsAndNothingIsWritten()
-        Dim unit = PluggedPort.Unit(15)
         Using program As New RunningProgram()
             Dim window As Form1 = program.Window
-            program.Connect()
-            program.Run(Sub()
-                            window.cmbOutputPortMinus.SelectedIndex = 1
-                            window.cmbOnOutputOrderMinus.SelectedIndex = 2
-                            window.cmbOutputPortPlus.SelectedIndex = 1
-                            window.cmbOnOutputOrderPlus.SelectedIndex = 1
-                            window.cmbExSetPlus.SelectedIndex = 1
-                        End Sub)
-            unit.Dispose()
-            unit = PluggedPort.Unit(13)
+            Using unit = PluggedPort.Unit(15)
+                program.Connect()
+                program.Run(Sub()
+                                window.cmbOutputPortMinus.SelectedIndex = 1
+                                window.cmbOnOutputOrderMinus.SelectedIndex = 2
+                                window.cmbOutputPortPlus.SelectedIndex = 1
+                                window.cmbOnOutputOrderPlus.SelectedIndex = 1
+                                window.cmbExSetPlus.SelectedIndex = 1
+                            End Sub)
+            End Using
+            Using unit = PluggedPort.Unit(13)
+                Dim writing = program.Begin(Sub() window.書込WToolStripMenuItem.PerformClick())
+                Assert.StartsWith("出力時間指定 [行う (単発)] を使用するには", program.Answer())
+                program.Finish(writing)
+                program.Run(Sub() window.cmbOnOutputOrderMinus.SelectedIndex = 1)
+                writing = program.Begin(Sub() window.書込WToolStripMenuItem.PerformClick())
+                Assert.StartsWith("外部入力拡張 を使用するには", program.Answer())
+                program.Finish(writing)
 
-            Dim writing = program.Begin(Sub() window.書込WToolStripMenuItem.PerformClick())
-            Assert.StartsWith("出力時間指定 [行う (単発)] を使用するには", program.Answer())
-            program.Finish(writing)
-            program.Run(Sub() window.cmbOnOutputOrderMinus.SelectedIndex = 1)
-            writing = program.Begin(Sub() window.書込WToolStripMenuItem.PerformClick())
-            Assert.StartsWith("外部入力拡張 を使用するには", program.Answer())
-            program.Finish(writing)
-
-            Assert.StartsWith("Flatshifterは出荷初期状態です", program.Connect())
+                Assert.StartsWith("Flatshifterは出荷初期状態です", program.Connect())
+            End Using
         End Using
-        unit.Dispose()
     End Sub
 
     <Fact>
