@@ -84,8 +84,8 @@ Partial Public Class Form1
         Dim wGetMaxU16Value As UShort
 
         Dim wIntervalWait As Integer = LOOP_WAIT_USB_RESET_COUNT    '間隔待ち時間の取得
-        ' Change tracking is off while controls are filled from the device. The paths after the
-        ' port opens set it back to True before returning.
+        ' Change tracking is off while controls are filled from the device. Every path sets it back
+        ' to True before returning.
         gNeedCheckChangingValueFlag = False   '読込みデータセット中は行わない
 
 
@@ -97,6 +97,7 @@ Partial Public Class Form1
         If AutoOpeningComPort(True) < 0 Then
             ' LED が正常なら見つかるはず
             '
+            gNeedCheckChangingValueFlag = True
 
             Return -1
 
@@ -641,6 +642,8 @@ Partial Public Class Form1
             If comPort Is Nothing Then
                 Continue For
             End If
+            ' A port tried before that held no unit is closed, so this one is opened in its place.
+            SerialPort1.Close()
             SerialPort1.Port = ZylSoft.Serial.SerialPort.StringToSerialCommPort(comPort)
 
             Try
@@ -683,7 +686,7 @@ Partial Public Class Form1
                     isHWFirmwareNo = True
                     ' On a match the loop exits with the port still open and comPort still naming
                     ' it. Callers must close SerialPort1 themselves.
-                    gHWFirmwareNo = CUInt(sendByteR(3) << 8) + sendByteR(4)
+                    gHWFirmwareNo = (CUInt(sendByteR(3)) << 8) + sendByteR(4)
                     gFirmwareStr = gHWFirmwareNo.ToString   '32796.2.9
                     Exit For    '発見
                 End If
@@ -802,6 +805,7 @@ Partial Public Class Form1
             Next
             If (CheckSum And 255) <> bRevCommand(5) Then
                 retCode = -4
+                Continue For
             End If
 
 
@@ -816,8 +820,9 @@ Partial Public Class Form1
 
         Next
 
-        ' Returns the attempt number that got a 6-byte reply. Otherwise it returns the last error:
-        ' -1 for no data, -2 for an exception, -3 for the wrong length.
+        ' Returns the attempt number that got a 6-byte reply with a good checksum. Otherwise it
+        ' returns the last error: -1 for no data, -2 for an exception, -3 for the wrong length, -4
+        ' for a bad checksum.
         If retTryCount > 0 Then
             Return retTryCount
         Else
@@ -838,6 +843,7 @@ Partial Public Class Form1
         If AutoOpeningComPort(True) < 0 Then
             ' LED が正常なら見つかるはず
             ' 接続できるか
+            objThrottleSettingSupport.Dispose()
             Exit Sub
 
         End If

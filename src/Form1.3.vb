@@ -192,6 +192,7 @@ Partial Public Class Form1
             ' Index 2 is the single-shot output mode that firmware 13 and below cannot use.
             If cmbOnOutputOrderMinus.SelectedIndex = 2 Or cmbOnOutputOrderPlus.SelectedIndex = 2 Then
                 MessageBox.Show("出力時間指定 [行う (単発)] を使用するには Flatshifter 本体の更新が必要です(現在のファームウェア " & gHWFirmwareNo.ToString & ")。スイッチング設定の該当箇所を修正し、再度書き込みを行ってください", "書き込み不可", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                SerialPort1.Close()
                 Return -1
 
             End If
@@ -199,6 +200,7 @@ Partial Public Class Form1
             ' Any extension setting other than index 0 needs firmware 14 or above.
             If cmbExSetMinus.SelectedIndex <> 0 Or cmbExSetPlus.SelectedIndex <> 0 Then
                 MessageBox.Show("外部入力拡張 を使用するには Flatshifter 本体の更新が必要です(現在のファームウェア " & gHWFirmwareNo.ToString & ")。[行わない]に変更し、再度書き込みを行ってください", "書き込み不可", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                SerialPort1.Close()
                 Return -1
 
             End If
@@ -268,6 +270,7 @@ Partial Public Class Form1
         If TransmitAndReceiveComPort(arSend, arRecv, 5) < 0 Then
 
             MessageBox.Show("本体ボタン設定が送信できませんでした。中断します", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            SerialPort1.Close()
             Return -2
 
         End If
@@ -531,7 +534,10 @@ Partial Public Class Form1
 
         'FlashIO 書込
         arSend(0) = 113
-        arSend(1) = arSend(2) = arSend(3) = arSend(4) = 0
+        arSend(1) = 0
+        arSend(2) = 0
+        arSend(3) = 0
+        arSend(4) = 0
         If TransmitAndReceiveComPort(arSend, arRecv, 5) < 0 Then
 
             MessageBox.Show("設定が書込できませんでした。中断します", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)

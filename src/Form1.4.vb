@@ -13,7 +13,14 @@ Partial Public Class Form1
         ' below, so code that reads it can tell a file load from an edit.
         gNeedCheckChangingValueFlag = False
 
-        Dim maBinaryArray As Byte() = System.IO.File.ReadAllBytes(gFileName)  ' Use IO.File
+        Dim maBinaryArray As Byte()
+        Try
+            maBinaryArray = System.IO.File.ReadAllBytes(gFileName)  ' Use IO.File
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ファイルエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            gNeedCheckChangingValueFlag = True
+            Return -1
+        End Try
 
         ' Accepts only a 200-byte file with "C","S" in bytes 0-1 and PRODUCT in byte 3. Byte 2
         ' (model), byte 4 (version) and byte 199 (checksum) are not compared here.

@@ -46,8 +46,8 @@ Partial Public Class Form1
     Private Sub btnPressureSettingSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPressureSettingSupport.Click
         Dim hInitPressure As New InitPressure
 
-        ' The calibration dialog, closing the port and disposing the dialog all run only when this
-        ' returns zero or more.
+        ' The calibration dialog and closing the port run only when this returns zero or more. The
+        ' dialog is disposed either way.
         If AutoOpeningComPort(True) >= 0 Then
             'キャリブレーション画面呼び出し
             hInitPressure.ShowDialog()
@@ -63,6 +63,8 @@ Partial Public Class Form1
             '通信を切る
             SerialPort1.Close()
             ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
+            hInitPressure.Dispose()
+        Else
             hInitPressure.Dispose()
         End If
     End Sub

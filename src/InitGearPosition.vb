@@ -94,7 +94,9 @@ Public Class InitGearPosition
 
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
-        ' Hides rather than disposes, so the labels keep the chosen values.
+        ' Hides rather than disposes, so the labels keep the chosen values. The timer stops, so
+        ' nothing polls the port from the hidden form.
+        Timer1.Enabled = False
         Me.Hide()
     End Sub
 

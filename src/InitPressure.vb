@@ -165,6 +165,9 @@ Public Class InitPressure
                 End If
 
                 Call OpenSerialport()
+                ' The reading that failed is taken again, so the sum stays ten good readings.
+                i -= 1
+                Continue For
             End If
 
             _gPressureSum += _gPressureNow

@@ -16,7 +16,8 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub WrittenSettingsAreCommittedAndReadBack()
-        Using unit = PluggedPort.Unit(), program As New RunningProgram()
+        'a noisy line: every other settings reply comes garbled, and is asked for again
+        Using unit = PluggedPort.Unit(15, 4), program As New RunningProgram()
             Dim window As Form1 = program.Window
             program.Connect()
             Dim written = program.Run(Function()
@@ -64,14 +65,17 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
-    Public Sub ConnectingWithoutAUnitSaysWhatIsMissing()
+    Public Sub ConnectingWithoutAUnitSaysWhatIsMissingAndALaterPortIsTried()
         Using program As New RunningProgram()
             Dim window As Form1 = program.Window
             Assert.StartsWith("通信ポートが見つかりません", program.Connect())
             Using port = PluggedPort.Silent()
                 Assert.StartsWith("通信できません", program.Connect())
+                Assert.False(program.Run(Function() window.gbSwitchingMinus.Enabled))
+                Using unit = PluggedPort.Unit(portPath:="/dev/ttyACM1")
+                    Assert.StartsWith("Flatshifterは出荷初期状態です", program.Connect())
+                End Using
             End Using
-            Assert.False(program.Run(Function() window.gbSwitchingMinus.Enabled))
         End Using
     End Sub
 

@@ -27,6 +27,11 @@ Public Class DialogTests
 
         Dim measuring = gProgram.Begin(Sub() dialog.btnSetNutoral.PerformClick())
         RunningProgram.WaitFor(Function() Application.OpenForms.OfType(Of MessageWait)().Any(Function(f) f.Visible))
+        'the unit goes away while the neutral is measured: after Retry the lost reading is taken again
+        gUnit.Dispose()
+        Assert.StartsWith("停止しました。USBケーブルをPCから抜き差しし", gProgram.WaitForMessage())
+        gUnit = PluggedPort.Unit()
+        gProgram.Answer(DialogResult.Retry)
         gProgram.Finish(measuring)
         Assert.Empty(gProgram.Run(Function() Application.OpenForms.OfType(Of MessageWait)().ToList()))
         Dim neutral = CInt(Read(dialog.lblPressureNutoralAD))

@@ -88,10 +88,14 @@ Public Class EditingTests
 
     <Fact>
     Public Sub AnEditMarksTheTitleOnce()
-        Using unit = PluggedPort.Unit(), program As New RunningProgram()
+        Using program As New RunningProgram()
             Dim window As Form1 = program.Window
-            program.Connect()
+            Using unit = PluggedPort.Unit()
+                program.Connect()
+            End Using
             Assert.Equal("Flatshifter Connector", program.Run(Function() window.Text))
+            'a read that finds no unit still watches the edits after it
+            Assert.StartsWith("通信ポートが見つかりません", program.Connect())
             program.Run(Sub() window.numOnPercentMinus.Value = 20)
             program.Run(Sub() window.cmbLedBrightnessRed.SelectedIndex = 0)
             Assert.Equal("Flatshifter Connector [更新]", program.Run(Function() window.Text))

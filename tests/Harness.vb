@@ -135,27 +135,30 @@ Friend NotInheritable Class RunningProgram
 End Class
 
 ''' <summary>
-''' A serial port at /dev/ttyACM0 made by socat, with the unit's stand-in, or nothing, behind it.
+''' A serial port at /dev/ttyACM0 (or another path) made by socat, with the unit's stand-in, or
+''' nothing, behind it.
 ''' </summary>
 Friend NotInheritable Class PluggedPort
     Implements IDisposable
 
     Friend Const Link As String = "/dev/ttyACM0"
     Private ReadOnly gSocat As Process
+    Private ReadOnly gPortPath As String
 
-    Private Sub New(command As String, arguments As String)
+    Private Sub New(command As String, arguments As String, portPath As String)
+        gPortPath = portPath
         gSocat = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False})
-        RunningProgram.WaitFor(Function() File.Exists(Link))
+        RunningProgram.WaitFor(Function() File.Exists(portPath))
     End Sub
 
     ''' <summary>The unit's stand-in, through the script that plugs it in.</summary>
-    Friend Shared Function Unit(Optional firmware As Integer = 15, Optional faultBits As Integer = 0) As PluggedPort
-        Return New PluggedPort("sh", String.Join(" ", Path.Combine(Root, "stubs", "plug-device.sh"), Link, firmware, faultBits))
+    Friend Shared Function Unit(Optional firmware As Integer = 15, Optional faultBits As Integer = 0, Optional portPath As String = Link) As PluggedPort
+        Return New PluggedPort("sh", String.Join(" ", Path.Combine(Root, "stubs", "plug-device.sh"), portPath, firmware, faultBits), portPath)
     End Function
 
     ''' <summary>A port with nothing that answers behind it.</summary>
     Friend Shared Function Silent() As PluggedPort
-        Return New PluggedPort("socat", "PTY,raw,echo=0,link=" & Link & " SYSTEM:""cat >/dev/null""")
+        Return New PluggedPort("socat", "PTY,raw,echo=0,link=" & Link & " SYSTEM:""cat >/dev/null""", Link)
     End Function
 
     Private Shared ReadOnly Property Root As String
@@ -172,7 +175,7 @@ Friend NotInheritable Class PluggedPort
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not gSocat.HasExited Then Process.Start("kill", "-TERM " & gSocat.Id).WaitForExit()
         gSocat.WaitForExit(5000)
-        If File.Exists(Link) OrElse New FileInfo(Link).Exists Then File.Delete(Link)
+        If File.Exists(gPortPath) OrElse New FileInfo(gPortPath).Exists Then File.Delete(gPortPath)
     End Sub
 
 End Class

@@ -1,7 +1,8 @@
 ' Plain stand-in for a Flatshifter unit, for a machine with no unit plugged in. It speaks the
 ' unit's protocol on standard input and output; plug-device.sh puts it behind a serial port.
 ' Arguments: firmware number (default 15), fault bits (default 0: bit 0 sensor fault, bit 1
-' corrupt data). Settings are kept in memory only, and the unit is factory blank until a commit.
+' corrupt data, bit 2 a noisy line that garbles byte 1 of every other reply to a settings read).
+' Settings are kept in memory only, and the unit is factory blank until a commit.
 Module Program
 
     Private ReadOnly WriteCommands As Integer() = {9, 11, 13, 15, 17, 19, 21, 23, 33, 35, 37, 39, 51, 55, 81, 83, 97, 99}
@@ -9,6 +10,7 @@ Module Program
     Private gFirmwareNo As Integer = 15
     Private gFaultBits As Byte = 0
     Private gCommitted As Boolean = False
+    Private gNoisyReplies As Integer = 0
 
     Sub Main(args As String())
         If args.Length > 0 Then gFirmwareNo = Integer.Parse(args(0))
@@ -58,7 +60,7 @@ Module Program
                 PutValue(reply, 1000 + CInt(3000 * live), 2)
             Case 66
                 reply(1) = If(gCommitted, CByte(1), CByte(0))
-                reply(2) = gFaultBits
+                reply(2) = gFaultBits And CByte(3)
             Case 113
                 gCommitted = True
             Case Else
@@ -73,6 +75,10 @@ Module Program
             sum += reply(i)
         Next
         reply(5) = CByte(sum And 255)
+        If (gFaultBits And 4) <> 0 AndAlso gStored.ContainsKey(command + 1) Then
+            gNoisyReplies += 1
+            If gNoisyReplies Mod 2 = 1 Then reply(1) = Not reply(1)
+        End If
         Return reply
     End Function
 
