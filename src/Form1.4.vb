@@ -136,10 +136,12 @@ Partial Public Class Form1
     Private Sub 設定を開くOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 設定を開くOToolStripMenuItem.Click
         gFileInfo = OpenFileDialog1.ShowDialog()
         If gFileInfo = Windows.Forms.DialogResult.OK Then
+            Dim lastFileName As String = gFileName
             gFileName = OpenFileDialog1.FileName
             EnableAllItems()
-            ' The return value is not used here. LoadConfig shows its own message on failure.
-            LoadConfig()
+            ' LoadConfig shows its own message on failure. A refused file does not become the file
+            ' that 上書き保存 writes to.
+            If LoadConfig() < 0 Then gFileName = lastFileName
         End If
     End Sub
 

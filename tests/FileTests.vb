@@ -90,6 +90,11 @@ Public Class FileTests
         gProgram.ChooseFile(gWindow.OpenFileDialog1, Path.Combine(gFolder, "range.qcf"))
         Assert.Equal("設定ファイル異常のため読み込みを中断しました", gProgram.Answer())
         gProgram.Finish(openingRange)
+
+        'a refused file does not become the one that 上書き保存 writes to
+        gProgram.Run(Sub() gWindow.上書き保存SToolStripMenuItem.PerformClick())
+        Assert.Equal(outOfRange, File.ReadAllBytes(Path.Combine(gFolder, "range.qcf")))
+        Assert.Equal("Flatshifter Connector - good.qcf", gProgram.Run(Function() gWindow.Text))
     End Sub
 
 End Class
