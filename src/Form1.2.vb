@@ -83,7 +83,7 @@ Partial Public Class Form1
         Dim wGetU16Value As UShort   '16bitは U で
         Dim wGetMaxU16Value As UShort
 
-        Dim wIntervalWait As Integer = LOOP_WAIT_USB_RESET_COUNT    '間隔待ち時間の取得
+        Dim wIntervalWait As Integer = 10    '間隔待ち時間の取得
         ' Change tracking is off while controls are filled from the device. Every path sets it back
         ' to True before returning.
         gNeedCheckChangingValueFlag = False   '読込みデータセット中は行わない
@@ -181,7 +181,7 @@ Partial Public Class Form1
             System.Threading.Thread.Sleep(wIntervalWait)
 
 
-            sendByteT(0) = LOOP_WAIT_USB_RESET_COUNT
+            sendByteT(0) = 10
             If TransmitAndReceiveComPort(sendByteT, sendByteR, 5) < 0 Then
 
                 MessageBox.Show("圧力センサー:認識幅 設定が正しく読み込めませんでした", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Stop)
@@ -289,8 +289,8 @@ Partial Public Class Form1
             End If
             ' The byte is clamped in place before it reaches the control. The recognition count
             ' below is passed through unclamped.
-            If sendByteR(1) > LOOP_WAIT_USB_RESET_MS Then
-                sendByteR(1) = LOOP_WAIT_USB_RESET_MS  'それ以上は実質何をやっても動かない
+            If sendByteR(1) > 100 Then
+                sendByteR(1) = 100  'それ以上は実質何をやっても動かない
             End If
             numOnPercentMinus.Value = sendByteR(1)
 
@@ -317,7 +317,7 @@ Partial Public Class Form1
 
             'マイナス側 ow 38, dim 38 圧力スイッチング設定
 
-            sendByteT(0) = PRODUCT
+            sendByteT(0) = 20
             If TransmitAndReceiveComPort(sendByteT, sendByteR, 5) < 0 Then
 
                 MessageBox.Show("マイナス側圧力スイッチング設定(3)が正しく読み込めませんでした", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Stop)
@@ -327,8 +327,8 @@ Partial Public Class Form1
             ' Byte 1 bit 1 selects throttle use and bit 0 selects direction.
             cmbUseThrottleFlagMinus.SelectedIndex = (sendByteR(1) >> 1) And 1
             cmbThrottleDirectionMinus.SelectedIndex = (sendByteR(1)) And 1
-            If sendByteR(2) > LOOP_WAIT_USB_RESET_MS Then
-                sendByteR(2) = LOOP_WAIT_USB_RESET_MS '　それ以上は上記のように実質何をやっても動かない
+            If sendByteR(2) > 100 Then
+                sendByteR(2) = 100 '　それ以上は上記のように実質何をやっても動かない
             End If
             numThrottlePercentMinus.Value = sendByteR(2)
             System.Threading.Thread.Sleep(wIntervalWait)
@@ -364,8 +364,8 @@ Partial Public Class Form1
                     cmbExSetPlus.SelectedIndex = wWork
                 End If
             End If
-            If sendByteR(1) > LOOP_WAIT_USB_RESET_MS Then
-                sendByteR(1) = LOOP_WAIT_USB_RESET_MS
+            If sendByteR(1) > 100 Then
+                sendByteR(1) = 100
             End If
             numOnPercentPlus.Value = sendByteR(1)
             numOnRecognitionCountPlus.Value = sendByteR(2)
@@ -398,8 +398,8 @@ Partial Public Class Form1
 
             cmbUseThrottleFlagPlus.SelectedIndex = (sendByteR(1) >> 1) And 1
             cmbThrottleDirectionPlus.SelectedIndex = (sendByteR(1)) And 1
-            If sendByteR(2) > LOOP_WAIT_USB_RESET_MS Then
-                sendByteR(2) = LOOP_WAIT_USB_RESET_MS
+            If sendByteR(2) > 100 Then
+                sendByteR(2) = 100
             End If
             numThrottlePercentPlus.Value = sendByteR(2)
             System.Threading.Thread.Sleep(wIntervalWait)
@@ -648,7 +648,7 @@ Partial Public Class Form1
 
             Try
                 'COM オープン中 例外時に閉じる
-                System.Threading.Thread.Sleep(LOOP_WAIT_USB_RESET_COUNT)
+                System.Threading.Thread.Sleep(10)
                 SerialPort1.Open()
 
                 SerialPort1.ClearInputBuffer()
@@ -782,7 +782,7 @@ Partial Public Class Form1
                 SerialPort1.ClearOutputBuffer()
 
                 SerialPort1.SendByteArray(bTransmitCommand, 6)
-                bRevCommand = SerialPort1.ReadBytes(6, FIRST_WAIT_USB_RESET_FAST_MS)
+                bRevCommand = SerialPort1.ReadBytes(6, 500)
             Catch ex As Exception
                 retCode = -2
                 Continue For

@@ -13,8 +13,8 @@ Partial Public Class Form1
 
         ' All flags start False, so any control whose condition fails is disabled. Index 0 and
         ' indexes above 7 are never read.
-        Dim vView(PRODUCT + 1) As Boolean
-        For i As Integer = 0 To PRODUCT
+        Dim vView(21) As Boolean
+        For i As Integer = 0 To 20
             vView(i) = False
         Next
 
@@ -85,8 +85,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ShowOutputSettingsPlus()
 
-        Dim vView(PRODUCT + 1) As Boolean
-        For i As Integer = 0 To PRODUCT
+        Dim vView(21) As Boolean
+        For i As Integer = 0 To 20
             vView(i) = False
         Next
 
@@ -174,9 +174,9 @@ Partial Public Class Form1
         Dim arSend(5) As Byte '送信用 5byteコマンド
         ' This buffer is handed to each exchange, but its contents are not read in this method.
         Dim arRecv(100) As Byte '受信ダミー呼び出し用
-        ' The constant is used here as a 10 ms pause after each frame. A full firmware-15 send
+        ' A 10 ms pause after each frame. A full firmware-15 send
         ' makes up to 18 pauses, about 180 ms in total.
-        Dim loopWaitms As Integer = LOOP_WAIT_USB_RESET_COUNT '内部通信確認(local)
+        Dim loopWaitms As Integer = 10 '内部通信確認(local)
 
         Cursor.Current = Cursors.WaitCursor
 

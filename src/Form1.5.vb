@@ -177,13 +177,13 @@ Partial Public Class Form1
         '
         Me.SerialPort1.AutoReceive = False
         Me.SerialPort1.AutoReconnect = False
-        Me.SerialPort1.AutoReconnectCheckInterval = FIRST_WAIT_USB_RESET_FAST_MS
+        Me.SerialPort1.AutoReconnectCheckInterval = 500
         Me.SerialPort1.BaudRate = ZylSoft.Serial.SerialBaudRate.br115200
         Me.SerialPort1.CloseWhenLineStatusIsZero = False
         Me.SerialPort1.CustomBaudRate = CType(0, UInteger)
         Me.SerialPort1.CustomPortName = "port1"
         Me.SerialPort1.DataWidth = ZylSoft.Serial.SerialDataWidth.dw8Bits
-        Me.SerialPort1.Delay = LOOP_WAIT_USB_RESET_MS
+        Me.SerialPort1.Delay = 100
         Me.SerialPort1.DiscardNulls = False
         Me.SerialPort1.DsrSensitivity = False
         Me.SerialPort1.EnableDtrOnOpen = False
@@ -193,16 +193,16 @@ Partial Public Class Form1
         Me.SerialPort1.EvtChar = CType(26, UInteger)
         Me.SerialPort1.HardwareFlowControl = ZylSoft.Serial.SerialHardwareFlowControl.hfcNone
         Me.SerialPort1.IdleInterval = 0
-        Me.SerialPort1.InputBuffer = FIRST_WAIT_USB_RESET_SLOW_MS
-        Me.SerialPort1.Interval = LOOP_WAIT_USB_RESET_MS
+        Me.SerialPort1.InputBuffer = 1000
+        Me.SerialPort1.Interval = 100
         Me.SerialPort1.LogDateTime = False
         Me.SerialPort1.LogFile = ""
         Me.SerialPort1.LogInput = False
         Me.SerialPort1.MaxLineLength = 0
-        Me.SerialPort1.MinCheckDisconnectedInterval = LOOP_WAIT_USB_RESET_MS
+        Me.SerialPort1.MinCheckDisconnectedInterval = 100
         Me.SerialPort1.NeedSynchronization = False
         Me.SerialPort1.NewLine = Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
-        Me.SerialPort1.OutputBuffer = FIRST_WAIT_USB_RESET_SLOW_MS
+        Me.SerialPort1.OutputBuffer = 1000
         Me.SerialPort1.PacketSize = CType(0, UInteger)
         Me.SerialPort1.ParityBits = ZylSoft.Serial.SerialParityBits.pbNone
         Me.SerialPort1.ParityCheck = False
@@ -216,8 +216,8 @@ Partial Public Class Form1
         Me.SerialPort1.SoftwareFlowControl = ZylSoft.Serial.SerialSoftwareFlowControl.sfcNone
         Me.SerialPort1.StopBits = ZylSoft.Serial.SerialStopBits.sb1Bit
         Me.SerialPort1.TxContinueOnXoff = True
-        Me.SerialPort1.WriteTotalTimeoutConstant = FIRST_WAIT_USB_RESET_SLOW_MS
-        Me.SerialPort1.WriteTotalTimeoutMultiplier = LOOP_WAIT_USB_RESET_MS
+        Me.SerialPort1.WriteTotalTimeoutConstant = 1000
+        Me.SerialPort1.WriteTotalTimeoutMultiplier = 100
         Me.SerialPort1.XoffChar = CType(19, UInteger)
         Me.SerialPort1.XoffLim = CType(1, UShort)
         Me.SerialPort1.XonChar = CType(17, UInteger)
@@ -241,18 +241,18 @@ Partial Public Class Form1
         Me.gbPressureInitialization.Controls.Add(Me.Label2)
         Me.gbPressureInitialization.Controls.Add(Me.Label1)
         Me.gbPressureInitialization.Enabled = False
-        Me.gbPressureInitialization.Location = New System.Drawing.Point(PRODUCT, 56)
+        Me.gbPressureInitialization.Location = New System.Drawing.Point(20, 56)
         Me.gbPressureInitialization.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.gbPressureInitialization.Name = "gbPressureInitialization"
         Me.gbPressureInitialization.Padding = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.gbPressureInitialization.Size = New System.Drawing.Size(338, 160)
-        Me.gbPressureInitialization.TabIndex = LOOP_WAIT_USB_RESET_COUNT
+        Me.gbPressureInitialization.TabIndex = 10
         Me.gbPressureInitialization.TabStop = False
         Me.gbPressureInitialization.Text = "圧力センサー"
         '
         'numPressureWidthAD
         '
-        Me.numPressureWidthAD.Increment = New Decimal(New Integer() {FIRST_WAIT_USB_RESET_SLOW_MS, 0, 0, 0})
+        Me.numPressureWidthAD.Increment = New Decimal(New Integer() {1000, 0, 0, 0})
         Me.numPressureWidthAD.Location = New System.Drawing.Point(185, 70)
         Me.numPressureWidthAD.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numPressureWidthAD.Maximum = New Decimal(New Integer() {8388600, 0, 0, 0})
@@ -376,7 +376,7 @@ Partial Public Class Form1
         '
         'numOnVoltMaxEx2Minus
         '
-        Me.numOnVoltMaxEx2Minus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_MS, 0, 0, 0})
+        Me.numOnVoltMaxEx2Minus.Increment = New Decimal(New Integer() {100, 0, 0, 0})
         Me.numOnVoltMaxEx2Minus.Location = New System.Drawing.Point(207, 108)
         Me.numOnVoltMaxEx2Minus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnVoltMaxEx2Minus.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
@@ -388,7 +388,7 @@ Partial Public Class Form1
         '
         'numOnVoltMinEx2Minus
         '
-        Me.numOnVoltMinEx2Minus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_MS, 0, 0, 0})
+        Me.numOnVoltMinEx2Minus.Increment = New Decimal(New Integer() {100, 0, 0, 0})
         Me.numOnVoltMinEx2Minus.Location = New System.Drawing.Point(207, 72)
         Me.numOnVoltMinEx2Minus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnVoltMinEx2Minus.Maximum = New Decimal(New Integer() {4999, 0, 0, 0})
@@ -409,7 +409,7 @@ Partial Public Class Form1
         '
         'numOnTimeEx2Minus
         '
-        Me.numOnTimeEx2Minus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_COUNT, 0, 0, 0})
+        Me.numOnTimeEx2Minus.Increment = New Decimal(New Integer() {10, 0, 0, 0})
         Me.numOnTimeEx2Minus.Location = New System.Drawing.Point(207, 36)
         Me.numOnTimeEx2Minus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnTimeEx2Minus.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
@@ -457,7 +457,7 @@ Partial Public Class Form1
         '
         'numOnVoltMaxEx1Minus
         '
-        Me.numOnVoltMaxEx1Minus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_MS, 0, 0, 0})
+        Me.numOnVoltMaxEx1Minus.Increment = New Decimal(New Integer() {100, 0, 0, 0})
         Me.numOnVoltMaxEx1Minus.Location = New System.Drawing.Point(207, 108)
         Me.numOnVoltMaxEx1Minus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnVoltMaxEx1Minus.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
@@ -469,7 +469,7 @@ Partial Public Class Form1
         '
         'numOnVoltMinEx1Minus
         '
-        Me.numOnVoltMinEx1Minus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_MS, 0, 0, 0})
+        Me.numOnVoltMinEx1Minus.Increment = New Decimal(New Integer() {100, 0, 0, 0})
         Me.numOnVoltMinEx1Minus.Location = New System.Drawing.Point(207, 72)
         Me.numOnVoltMinEx1Minus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnVoltMinEx1Minus.Maximum = New Decimal(New Integer() {4999, 0, 0, 0})
@@ -490,7 +490,7 @@ Partial Public Class Form1
         '
         'numOnTimeEx1Minus
         '
-        Me.numOnTimeEx1Minus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_COUNT, 0, 0, 0})
+        Me.numOnTimeEx1Minus.Increment = New Decimal(New Integer() {10, 0, 0, 0})
         Me.numOnTimeEx1Minus.Location = New System.Drawing.Point(207, 36)
         Me.numOnTimeEx1Minus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnTimeEx1Minus.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
@@ -513,7 +513,7 @@ Partial Public Class Form1
         'lm6
         '
         Me.lm6.AutoSize = True
-        Me.lm6.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 310)
+        Me.lm6.Location = New System.Drawing.Point(10, 310)
         Me.lm6.Name = "lm6"
         Me.lm6.Size = New System.Drawing.Size(116, 18)
         Me.lm6.TabIndex = 23
@@ -539,7 +539,7 @@ Partial Public Class Form1
         Me.cmbUseThrottleFlagMinus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.cmbUseThrottleFlagMinus.Name = "cmbUseThrottleFlagMinus"
         Me.cmbUseThrottleFlagMinus.Size = New System.Drawing.Size(129, 26)
-        Me.cmbUseThrottleFlagMinus.TabIndex = PRODUCT
+        Me.cmbUseThrottleFlagMinus.TabIndex = 20
         '
         'cmbExSetMinus
         '
@@ -561,12 +561,12 @@ Partial Public Class Form1
         Me.cmbOnOutputOrderMinus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.cmbOnOutputOrderMinus.Name = "cmbOnOutputOrderMinus"
         Me.cmbOnOutputOrderMinus.Size = New System.Drawing.Size(129, 26)
-        Me.cmbOnOutputOrderMinus.TabIndex = LOOP_WAIT_USB_RESET_COUNT
+        Me.cmbOnOutputOrderMinus.TabIndex = 10
         '
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 38)
+        Me.Label3.Location = New System.Drawing.Point(10, 38)
         Me.Label3.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(87, 18)
@@ -575,7 +575,7 @@ Partial Public Class Form1
         '
         'numOnTimeMinus
         '
-        Me.numOnTimeMinus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_COUNT, 0, 0, 0})
+        Me.numOnTimeMinus.Increment = New Decimal(New Integer() {10, 0, 0, 0})
         Me.numOnTimeMinus.Location = New System.Drawing.Point(220, 207)
         Me.numOnTimeMinus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnTimeMinus.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
@@ -588,7 +588,7 @@ Partial Public Class Form1
         'lm3
         '
         Me.lm3.AutoSize = True
-        Me.lm3.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 172)
+        Me.lm3.Location = New System.Drawing.Point(10, 172)
         Me.lm3.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lm3.Name = "lm3"
         Me.lm3.Size = New System.Drawing.Size(116, 18)
@@ -597,7 +597,7 @@ Partial Public Class Form1
         '
         'numThrottlePercentMinus
         '
-        Me.numThrottlePercentMinus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_COUNT, 0, 0, 0})
+        Me.numThrottlePercentMinus.Increment = New Decimal(New Integer() {10, 0, 0, 0})
         Me.numThrottlePercentMinus.Location = New System.Drawing.Point(220, 712)
         Me.numThrottlePercentMinus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numThrottlePercentMinus.Name = "numThrottlePercentMinus"
@@ -628,7 +628,7 @@ Partial Public Class Form1
         'lm7
         '
         Me.lm7.AutoSize = True
-        Me.lm7.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 680)
+        Me.lm7.Location = New System.Drawing.Point(10, 680)
         Me.lm7.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lm7.Name = "lm7"
         Me.lm7.Size = New System.Drawing.Size(109, 18)
@@ -638,7 +638,7 @@ Partial Public Class Form1
         'lm5
         '
         Me.lm5.AutoSize = True
-        Me.lm5.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 244)
+        Me.lm5.Location = New System.Drawing.Point(10, 244)
         Me.lm5.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lm5.Name = "lm5"
         Me.lm5.Size = New System.Drawing.Size(156, 36)
@@ -658,7 +658,7 @@ Partial Public Class Form1
         'lm4
         '
         Me.lm4.AutoSize = True
-        Me.lm4.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 210)
+        Me.lm4.Location = New System.Drawing.Point(10, 210)
         Me.lm4.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lm4.Name = "lm4"
         Me.lm4.Size = New System.Drawing.Size(129, 18)
@@ -668,7 +668,7 @@ Partial Public Class Form1
         'lm1
         '
         Me.lm1.AutoSize = True
-        Me.lm1.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 74)
+        Me.lm1.Location = New System.Drawing.Point(10, 74)
         Me.lm1.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lm1.Name = "lm1"
         Me.lm1.Size = New System.Drawing.Size(186, 18)
@@ -678,7 +678,7 @@ Partial Public Class Form1
         'lm2
         '
         Me.lm2.AutoSize = True
-        Me.lm2.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 111)
+        Me.lm2.Location = New System.Drawing.Point(10, 111)
         Me.lm2.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lm2.Name = "lm2"
         Me.lm2.Size = New System.Drawing.Size(97, 18)
@@ -687,14 +687,14 @@ Partial Public Class Form1
         '
         'numIgnoreTimeMinus
         '
-        Me.numIgnoreTimeMinus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_COUNT, 0, 0, 0})
+        Me.numIgnoreTimeMinus.Increment = New Decimal(New Integer() {10, 0, 0, 0})
         Me.numIgnoreTimeMinus.Location = New System.Drawing.Point(220, 246)
         Me.numIgnoreTimeMinus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numIgnoreTimeMinus.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.numIgnoreTimeMinus.Name = "numIgnoreTimeMinus"
         Me.numIgnoreTimeMinus.Size = New System.Drawing.Size(93, 25)
         Me.numIgnoreTimeMinus.TabIndex = 12
-        Me.numIgnoreTimeMinus.Value = New Decimal(New Integer() {FIRST_WAIT_USB_RESET_FAST_MS, 0, 0, 0})
+        Me.numIgnoreTimeMinus.Value = New Decimal(New Integer() {500, 0, 0, 0})
         '
         'gbSwitchingPlus
         '
@@ -733,7 +733,7 @@ Partial Public Class Form1
         'lp6
         '
         Me.lp6.AutoSize = True
-        Me.lp6.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 310)
+        Me.lp6.Location = New System.Drawing.Point(10, 310)
         Me.lp6.Name = "lp6"
         Me.lp6.Size = New System.Drawing.Size(116, 18)
         Me.lp6.TabIndex = 32
@@ -767,7 +767,7 @@ Partial Public Class Form1
         '
         'numOnVoltMaxEx2Plus
         '
-        Me.numOnVoltMaxEx2Plus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_MS, 0, 0, 0})
+        Me.numOnVoltMaxEx2Plus.Increment = New Decimal(New Integer() {100, 0, 0, 0})
         Me.numOnVoltMaxEx2Plus.Location = New System.Drawing.Point(207, 108)
         Me.numOnVoltMaxEx2Plus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnVoltMaxEx2Plus.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
@@ -779,7 +779,7 @@ Partial Public Class Form1
         '
         'numOnVoltMinEx2Plus
         '
-        Me.numOnVoltMinEx2Plus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_MS, 0, 0, 0})
+        Me.numOnVoltMinEx2Plus.Increment = New Decimal(New Integer() {100, 0, 0, 0})
         Me.numOnVoltMinEx2Plus.Location = New System.Drawing.Point(207, 72)
         Me.numOnVoltMinEx2Plus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnVoltMinEx2Plus.Maximum = New Decimal(New Integer() {4999, 0, 0, 0})
@@ -800,7 +800,7 @@ Partial Public Class Form1
         '
         'numOnTimeEx2Plus
         '
-        Me.numOnTimeEx2Plus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_COUNT, 0, 0, 0})
+        Me.numOnTimeEx2Plus.Increment = New Decimal(New Integer() {10, 0, 0, 0})
         Me.numOnTimeEx2Plus.Location = New System.Drawing.Point(207, 36)
         Me.numOnTimeEx2Plus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnTimeEx2Plus.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
@@ -870,7 +870,7 @@ Partial Public Class Form1
         '
         'numOnVoltMaxEx1Plus
         '
-        Me.numOnVoltMaxEx1Plus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_MS, 0, 0, 0})
+        Me.numOnVoltMaxEx1Plus.Increment = New Decimal(New Integer() {100, 0, 0, 0})
         Me.numOnVoltMaxEx1Plus.Location = New System.Drawing.Point(207, 108)
         Me.numOnVoltMaxEx1Plus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnVoltMaxEx1Plus.Maximum = New Decimal(New Integer() {5000, 0, 0, 0})
@@ -882,7 +882,7 @@ Partial Public Class Form1
         '
         'numOnVoltMinEx1Plus
         '
-        Me.numOnVoltMinEx1Plus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_MS, 0, 0, 0})
+        Me.numOnVoltMinEx1Plus.Increment = New Decimal(New Integer() {100, 0, 0, 0})
         Me.numOnVoltMinEx1Plus.Location = New System.Drawing.Point(207, 72)
         Me.numOnVoltMinEx1Plus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnVoltMinEx1Plus.Maximum = New Decimal(New Integer() {4999, 0, 0, 0})
@@ -903,7 +903,7 @@ Partial Public Class Form1
         '
         'numOnTimeEx1Plus
         '
-        Me.numOnTimeEx1Plus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_COUNT, 0, 0, 0})
+        Me.numOnTimeEx1Plus.Increment = New Decimal(New Integer() {10, 0, 0, 0})
         Me.numOnTimeEx1Plus.Location = New System.Drawing.Point(207, 36)
         Me.numOnTimeEx1Plus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnTimeEx1Plus.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
@@ -964,12 +964,12 @@ Partial Public Class Form1
         Me.cmbOnOutputOrderPlus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.cmbOnOutputOrderPlus.Name = "cmbOnOutputOrderPlus"
         Me.cmbOnOutputOrderPlus.Size = New System.Drawing.Size(129, 26)
-        Me.cmbOnOutputOrderPlus.TabIndex = LOOP_WAIT_USB_RESET_COUNT
+        Me.cmbOnOutputOrderPlus.TabIndex = 10
         '
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 38)
+        Me.Label13.Location = New System.Drawing.Point(10, 38)
         Me.Label13.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(87, 18)
@@ -978,7 +978,7 @@ Partial Public Class Form1
         '
         'numOnTimePlus
         '
-        Me.numOnTimePlus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_COUNT, 0, 0, 0})
+        Me.numOnTimePlus.Increment = New Decimal(New Integer() {10, 0, 0, 0})
         Me.numOnTimePlus.Location = New System.Drawing.Point(220, 207)
         Me.numOnTimePlus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numOnTimePlus.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
@@ -991,7 +991,7 @@ Partial Public Class Form1
         'lp3
         '
         Me.lp3.AutoSize = True
-        Me.lp3.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 172)
+        Me.lp3.Location = New System.Drawing.Point(10, 172)
         Me.lp3.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lp3.Name = "lp3"
         Me.lp3.Size = New System.Drawing.Size(116, 18)
@@ -1031,7 +1031,7 @@ Partial Public Class Form1
         'lp7
         '
         Me.lp7.AutoSize = True
-        Me.lp7.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 680)
+        Me.lp7.Location = New System.Drawing.Point(10, 680)
         Me.lp7.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lp7.Name = "lp7"
         Me.lp7.Size = New System.Drawing.Size(109, 18)
@@ -1041,7 +1041,7 @@ Partial Public Class Form1
         'lp5
         '
         Me.lp5.AutoSize = True
-        Me.lp5.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 244)
+        Me.lp5.Location = New System.Drawing.Point(10, 244)
         Me.lp5.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lp5.Name = "lp5"
         Me.lp5.Size = New System.Drawing.Size(156, 36)
@@ -1061,7 +1061,7 @@ Partial Public Class Form1
         'lp4
         '
         Me.lp4.AutoSize = True
-        Me.lp4.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 210)
+        Me.lp4.Location = New System.Drawing.Point(10, 210)
         Me.lp4.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lp4.Name = "lp4"
         Me.lp4.Size = New System.Drawing.Size(129, 18)
@@ -1071,7 +1071,7 @@ Partial Public Class Form1
         'lp1
         '
         Me.lp1.AutoSize = True
-        Me.lp1.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 74)
+        Me.lp1.Location = New System.Drawing.Point(10, 74)
         Me.lp1.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lp1.Name = "lp1"
         Me.lp1.Size = New System.Drawing.Size(131, 18)
@@ -1081,7 +1081,7 @@ Partial Public Class Form1
         'lp2
         '
         Me.lp2.AutoSize = True
-        Me.lp2.Location = New System.Drawing.Point(LOOP_WAIT_USB_RESET_COUNT, 111)
+        Me.lp2.Location = New System.Drawing.Point(10, 111)
         Me.lp2.Margin = New System.Windows.Forms.Padding(5, 0, 5, 0)
         Me.lp2.Name = "lp2"
         Me.lp2.Size = New System.Drawing.Size(97, 18)
@@ -1090,14 +1090,14 @@ Partial Public Class Form1
         '
         'numIgnoreTimePlus
         '
-        Me.numIgnoreTimePlus.Increment = New Decimal(New Integer() {LOOP_WAIT_USB_RESET_COUNT, 0, 0, 0})
+        Me.numIgnoreTimePlus.Increment = New Decimal(New Integer() {10, 0, 0, 0})
         Me.numIgnoreTimePlus.Location = New System.Drawing.Point(220, 246)
         Me.numIgnoreTimePlus.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.numIgnoreTimePlus.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.numIgnoreTimePlus.Name = "numIgnoreTimePlus"
         Me.numIgnoreTimePlus.Size = New System.Drawing.Size(93, 25)
         Me.numIgnoreTimePlus.TabIndex = 12
-        Me.numIgnoreTimePlus.Value = New Decimal(New Integer() {FIRST_WAIT_USB_RESET_FAST_MS, 0, 0, 0})
+        Me.numIgnoreTimePlus.Value = New Decimal(New Integer() {500, 0, 0, 0})
         '
         'gbThrottleInitialization
         '
@@ -1107,12 +1107,12 @@ Partial Public Class Form1
         Me.gbThrottleInitialization.Controls.Add(Me.Label23)
         Me.gbThrottleInitialization.Controls.Add(Me.Label24)
         Me.gbThrottleInitialization.Enabled = False
-        Me.gbThrottleInitialization.Location = New System.Drawing.Point(PRODUCT, 225)
+        Me.gbThrottleInitialization.Location = New System.Drawing.Point(20, 225)
         Me.gbThrottleInitialization.Margin = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.gbThrottleInitialization.Name = "gbThrottleInitialization"
         Me.gbThrottleInitialization.Padding = New System.Windows.Forms.Padding(5, 4, 5, 4)
         Me.gbThrottleInitialization.Size = New System.Drawing.Size(338, 160)
-        Me.gbThrottleInitialization.TabIndex = PRODUCT
+        Me.gbThrottleInitialization.TabIndex = 20
         Me.gbThrottleInitialization.TabStop = False
         Me.gbThrottleInitialization.Text = "スロットルセンサー"
         '
@@ -1135,7 +1135,7 @@ Partial Public Class Form1
         Me.numThrottleMinMV.Name = "numThrottleMinMV"
         Me.numThrottleMinMV.Size = New System.Drawing.Size(135, 25)
         Me.numThrottleMinMV.TabIndex = 1
-        Me.numThrottleMinMV.Value = New Decimal(New Integer() {FIRST_WAIT_USB_RESET_FAST_MS, 0, 0, 0})
+        Me.numThrottleMinMV.Value = New Decimal(New Integer() {500, 0, 0, 0})
         '
         'btnThrottleSettingSupport
         '
@@ -1174,7 +1174,7 @@ Partial Public Class Form1
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ファイルFToolStripMenuItem, Me.編集EToolStripMenuItem, Me.通信CToolStripMenuItem, Me.ヘルプHToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
-        Me.MenuStrip1.Padding = New System.Windows.Forms.Padding(LOOP_WAIT_USB_RESET_COUNT, 3, 0, 3)
+        Me.MenuStrip1.Padding = New System.Windows.Forms.Padding(10, 3, 0, 3)
         Me.MenuStrip1.Size = New System.Drawing.Size(1043, 35)
         Me.MenuStrip1.TabIndex = 108
         Me.MenuStrip1.Text = "MenuStrip1"
@@ -1306,7 +1306,7 @@ Partial Public Class Form1
         Me.gbButtonFunction.Controls.Add(Me.Label11)
         Me.gbButtonFunction.Controls.Add(Me.cmbButtonFunctionPower)
         Me.gbButtonFunction.Enabled = False
-        Me.gbButtonFunction.Location = New System.Drawing.Point(PRODUCT, 393)
+        Me.gbButtonFunction.Location = New System.Drawing.Point(20, 393)
         Me.gbButtonFunction.Name = "gbButtonFunction"
         Me.gbButtonFunction.Size = New System.Drawing.Size(340, 117)
         Me.gbButtonFunction.TabIndex = 30
@@ -1362,7 +1362,7 @@ Partial Public Class Form1
         Me.gbLedBrightness.Controls.Add(Me.Label26)
         Me.gbLedBrightness.Controls.Add(Me.cmbLedBrightnessBlue)
         Me.gbLedBrightness.Enabled = False
-        Me.gbLedBrightness.Location = New System.Drawing.Point(PRODUCT, 516)
+        Me.gbLedBrightness.Location = New System.Drawing.Point(20, 516)
         Me.gbLedBrightness.Name = "gbLedBrightness"
         Me.gbLedBrightness.Size = New System.Drawing.Size(340, 78)
         Me.gbLedBrightness.TabIndex = 40
@@ -1416,7 +1416,7 @@ Partial Public Class Form1
         Me.gbAnalogOutput.Controls.Add(Me.cmbAnalogOutputInverted)
         Me.gbAnalogOutput.Controls.Add(Me.Label41)
         Me.gbAnalogOutput.Enabled = False
-        Me.gbAnalogOutput.Location = New System.Drawing.Point(PRODUCT, 600)
+        Me.gbAnalogOutput.Location = New System.Drawing.Point(20, 600)
         Me.gbAnalogOutput.Name = "gbAnalogOutput"
         Me.gbAnalogOutput.Size = New System.Drawing.Size(338, 72)
         Me.gbAnalogOutput.TabIndex = 50

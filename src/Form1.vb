@@ -8,20 +8,12 @@ Imports System.ComponentModel
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' PRODUCT (20) also sets the extra form height on Windows major version 5 in Form1_Load.
-    ''' Changing it resizes the form there too.
-    ''' </summary>
     Private Const PRODUCT As Integer = 20
     Private Const INTERNALVERSION As Integer = 2
     ''USBのリセットワーク値
     Public Const FIRST_WAIT_USB_RESET_FAST_MS As Integer = 500
     Public Const FIRST_WAIT_USB_RESET_SLOW_MS As Integer = 1000
     Public Const LOOP_WAIT_USB_RESET_MS As Integer = 100
-    ''' <summary>
-    ''' LOOP_WAIT_USB_RESET_COUNT (10) is also the extra form width on major version 5 and the OS
-    ''' version threshold for gUSBResetMode. Changing it moves both.
-    ''' </summary>
     Public Const LOOP_WAIT_USB_RESET_COUNT As Integer = 10
 
     Private gPortList() As String
@@ -143,11 +135,11 @@ Partial Public Class Form1
         Dim TargetOSVer As String
 
         ' Major version 5 covers Windows 2000/XP/Server 2003. The form grows by 10 in width and 20
-        ' in height, the values of the two constants used.
+        ' in height.
         If System.Environment.OSVersion.Version.Major = 5 Then
             '' OS がXPの場合はサイズ不足分を追加する
-            Me.Width = Me.Width + LOOP_WAIT_USB_RESET_COUNT
-            Me.Height = Me.Height + PRODUCT
+            Me.Width = Me.Width + 10
+            Me.Height = Me.Height + 20
         End If
 
         '' フォームタイトル作成
@@ -216,9 +208,7 @@ Partial Public Class Form1
         ' Only the part before the first "." is parsed. For example, "6.1.7601" gives 6 and
         ' "10.0.19045" gives 10.
         gOSVersion = Integer.Parse(TargetOSVer)
-        ' The comparison is against LOOP_WAIT_USB_RESET_COUNT, so version 10 and above select mode
-        ' 0.
-        If gOSVersion >= LOOP_WAIT_USB_RESET_COUNT Then
+        If gOSVersion >= 10 Then
 
             ' Mode 0 applies to major version 10 and above.
             gUSBResetMode = 0
