@@ -319,9 +319,9 @@ Public Class CheckRunning
 
             ' Mode 1 waits 500 ms and mode 2 waits 1000 ms. Any other mode reconnects at once.
             If Form1.gUSBResetMode = 1 Then
-                System.Threading.Thread.Sleep(500)
+                System.Threading.Thread.Sleep(Form1.FIRST_WAIT_USB_RESET_FAST_MS)
             ElseIf Form1.gUSBResetMode = 2 Then
-                System.Threading.Thread.Sleep(1000)
+                System.Threading.Thread.Sleep(Form1.FIRST_WAIT_USB_RESET_SLOW_MS)
             End If
 
             ' Repaints the window before the blocking sleeps below.
@@ -330,13 +330,13 @@ Public Class CheckRunning
             gSerialPortRecoonectCount = 1
 
             ' Up to 10 attempts, 100 ms apart. A result above 0 counts as connected.
-            For i = 1 To 10
+            For i = 1 To Form1.LOOP_WAIT_USB_RESET_COUNT
                 If Form1.AutoOpeningComPort(False) > 0 Then
                     gSerialPortRecoonectCount = 0
                     Timer1.Enabled = True
                     Exit Sub
                 End If
-                System.Threading.Thread.Sleep(100)
+                System.Threading.Thread.Sleep(Form1.LOOP_WAIT_USB_RESET_MS)
 
                 Form1.SerialPort1.Close()
 

@@ -167,7 +167,7 @@ Partial Public Class Form1
         ' LoadConfig checks bytes 0, 1 and 3 of this header only.
         outputData(2) = 0         'Model
         outputData(3) = PRODUCT   'Product
-        outputData(4) = 2         'Version
+        outputData(4) = INTERNALVERSION   'Version
 
         '圧力センサー
         Dim aValueL As Long

@@ -127,19 +127,19 @@ Public Class InitGearPosition
             Dim c As Integer
             Form1.SerialPort1.Close()
             If (Form1.gUSBResetMode = 1) Then
-                System.Threading.Thread.Sleep(500)
+                System.Threading.Thread.Sleep(Form1.FIRST_WAIT_USB_RESET_FAST_MS)
             ElseIf (Form1.gUSBResetMode = 2) Then
-                System.Threading.Thread.Sleep(1000)
+                System.Threading.Thread.Sleep(Form1.FIRST_WAIT_USB_RESET_SLOW_MS)
             End If
             Me.Refresh()
             gSerialPortRecoonectCount = 1
-            For c = 1 To 10
+            For c = 1 To Form1.LOOP_WAIT_USB_RESET_COUNT
                 If (Form1.AutoOpeningComPort(False)) > 0 Then
                     gSerialPortRecoonectCount = 0
                     Timer1.Enabled = True
                     Exit For
                 End If
-                System.Threading.Thread.Sleep(100)
+                System.Threading.Thread.Sleep(Form1.LOOP_WAIT_USB_RESET_MS)
                 Form1.SerialPort1.Close()
             Next
         End If

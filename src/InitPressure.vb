@@ -243,9 +243,9 @@ Public Class InitPressure
             Form1.SerialPort1.Close()
             '再接続処理用インターバル
             If Form1.gUSBResetMode = 1 Then
-                System.Threading.Thread.Sleep(500)
+                System.Threading.Thread.Sleep(Form1.FIRST_WAIT_USB_RESET_FAST_MS)
             ElseIf Form1.gUSBResetMode = 2 Then
-                System.Threading.Thread.Sleep(1000)
+                System.Threading.Thread.Sleep(Form1.FIRST_WAIT_USB_RESET_SLOW_MS)
             End If
             Me.Refresh()
 
@@ -253,13 +253,13 @@ Public Class InitPressure
             ' reconnect is tried only once until a good reading resets the count.
             gSerialPortRecoonectCount = 1
 
-            For i As Integer = 1 To 10 Step 1
+            For i As Integer = 1 To Form1.LOOP_WAIT_USB_RESET_COUNT Step 1
                 If (Form1.AutoOpeningComPort(False) > 0) Then
                     gSerialPortRecoonectCount = 0
                     Timer1.Enabled = True
                     Exit For
                 End If
-                System.Threading.Thread.Sleep(100)
+                System.Threading.Thread.Sleep(Form1.LOOP_WAIT_USB_RESET_MS)
                 Form1.SerialPort1.Close()
             Next
 

@@ -112,20 +112,20 @@ Public Class InitThrottle
       If gSerialPortRecoonectCount = 0 And (Form1.gHWFirmwareNo >= 15) Then
         Form1.SerialPort1.Close()
         If Form1.gUSBResetMode = 1 Then
-          Thread.Sleep(500)
+          Thread.Sleep(Form1.FIRST_WAIT_USB_RESET_FAST_MS)
         ElseIf Form1.gUSBResetMode = 2 Then
-          Thread.Sleep(1000)
+          Thread.Sleep(Form1.FIRST_WAIT_USB_RESET_SLOW_MS)
         End If
         Refresh()
         gSerialPortRecoonectCount = 1
-        For i As Integer = 1 To 10
+        For i As Integer = 1 To Form1.LOOP_WAIT_USB_RESET_COUNT
           iRet = Form1.AutoOpeningComPort(False)
           If iRet > 0 Then
             gSerialPortRecoonectCount = 0
             Timer1.Enabled = True
             Exit For
           Else
-            System.Threading.Thread.Sleep(100)
+            System.Threading.Thread.Sleep(Form1.LOOP_WAIT_USB_RESET_MS)
             Form1.SerialPort1.Close()
           End If
         Next
