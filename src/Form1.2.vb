@@ -753,10 +753,6 @@ Partial Public Class Form1
             CheckSum += bTransmitCommand(iLoopI)
         Next
 
-        For iLoopI = 0 To 4
-            bTransmitCommand(iLoopI) = bTransmitCommand(iLoopI)
-
-        Next
         ' The checksum overwrites element 5 of the caller's array. Every transmit array must have
         ' at least 6 elements. For example, 200 and 100 in bytes 0-1 give (300 And 255) = 44.
         bTransmitCommand(5) = CByte(CheckSum And 255)

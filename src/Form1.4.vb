@@ -7,7 +7,6 @@ Partial Public Class Form1
     'Windows フォーム デザイナーで必要です。
 
     Public Function LoadConfig() As Integer
-        Dim i As Integer
 
         ' Cleared while the controls are being filled. It is set back to True before each Return
         ' below, so code that reads it can tell a file load from an edit.
@@ -58,9 +57,9 @@ Partial Public Class Form1
                 numOnTimeMinus.Value = (CLng(maBinaryArray(34)) << 8) + CLng(maBinaryArray(35))  '0.1s
                 numIgnoreTimeMinus.Value = (CLng(maBinaryArray(36)) << 8) + CLng(maBinaryArray(37))  '0.1s
                 cmbUseThrottleFlagMinus.SelectedIndex = maBinaryArray(38)
-                numThrottlePercentMinus.Value = CInt(maBinaryArray(39))
-                cmbThrottleDirectionMinus.SelectedIndex = CInt(maBinaryArray(40))
-                cmbExSetMinus.SelectedIndex = CInt(maBinaryArray(41))
+                numThrottlePercentMinus.Value = maBinaryArray(39)
+                cmbThrottleDirectionMinus.SelectedIndex = maBinaryArray(40)
+                cmbExSetMinus.SelectedIndex = maBinaryArray(41)
                 numOnTimeEx1Minus.Value = (CLng(maBinaryArray(42)) << 8) + CLng(maBinaryArray(43))  '0.1s
                 numOnTimeEx2Minus.Value = (CLng(maBinaryArray(44)) << 8) + CLng(maBinaryArray(45))  '0.1s
 
@@ -77,9 +76,9 @@ Partial Public Class Form1
                 numOnTimePlus.Value = (CLng(maBinaryArray(offsetPlus + 34)) << 8) + CLng(maBinaryArray(offsetPlus + 35))  '64-65  '0.1s
                 numIgnoreTimePlus.Value = (CLng(maBinaryArray(offsetPlus + 36)) << 8) + CLng(maBinaryArray(offsetPlus + 37))  '66-67 '0.1s
                 cmbUseThrottleFlagPlus.SelectedIndex = maBinaryArray(offsetPlus + 38) '68
-                numThrottlePercentPlus.Value = CInt(maBinaryArray(offsetPlus + 39))  '69
-                cmbThrottleDirectionPlus.SelectedIndex = CInt(maBinaryArray(offsetPlus + 40)) '70
-                cmbExSetPlus.SelectedIndex = CInt(maBinaryArray(offsetPlus + 41)) '71
+                numThrottlePercentPlus.Value = maBinaryArray(offsetPlus + 39)  '69
+                cmbThrottleDirectionPlus.SelectedIndex = maBinaryArray(offsetPlus + 40) '70
+                cmbExSetPlus.SelectedIndex = maBinaryArray(offsetPlus + 41) '71
                 numOnTimeEx1Plus.Value = (CLng(maBinaryArray(offsetPlus + 42)) << 8) + CLng(maBinaryArray(offsetPlus + 43))  '0.1s '72-73
                 numOnTimeEx2Plus.Value = (CLng(maBinaryArray(offsetPlus + 44)) << 8) + CLng(maBinaryArray(offsetPlus + 45))  '0.1s '74-75
 

@@ -94,30 +94,26 @@ Partial Public Class Form1
     ''' <param name="hParent"></param>
     ''' <remarks></remarks>
     Private Sub CollectWatchingContol(ByVal hParent As Control)
-        ' The Exit Do at the end means this loop body runs exactly once.
-        Do
-            For Each hControl As Control In hParent.Controls
-                ' Recurse into containers such as group boxes, so NumericUpDown and ComboBox
-                ' controls at any depth get watched.
-                If hControl.HasChildren = True Then
-                    ''子コントロールを持っていたらそのコントロールもチェック
-                    CollectWatchingContol(hControl)
-                End If
+        For Each hControl As Control In hParent.Controls
+            ' Recurse into containers such as group boxes, so NumericUpDown and ComboBox
+            ' controls at any depth get watched.
+            If hControl.HasChildren = True Then
+                ''子コントロールを持っていたらそのコントロールもチェック
+                CollectWatchingContol(hControl)
+            End If
 
-                ' AddHandler is not guarded. Calling this method twice on the same parent would
-                ' run ChangedValue twice per change.
-                If TypeOf hControl Is NumericUpDown Then
-                    ''値を入力する場合、valueChangedを監視
-                    AddHandler CType(hControl, NumericUpDown).ValueChanged, AddressOf ChangedValue
-                End If
+            ' AddHandler is not guarded. Calling this method twice on the same parent would
+            ' run ChangedValue twice per change.
+            If TypeOf hControl Is NumericUpDown Then
+                ''値を入力する場合、valueChangedを監視
+                AddHandler CType(hControl, NumericUpDown).ValueChanged, AddressOf ChangedValue
+            End If
 
-                If TypeOf hControl Is ComboBox Then
-                    ''選択する場合、SelectedIndexChangedを監視
-                    AddHandler CType(hControl, ComboBox).SelectedIndexChanged, AddressOf ChangedValue
-                End If
-            Next
-            Exit Do
-        Loop
+            If TypeOf hControl Is ComboBox Then
+                ''選択する場合、SelectedIndexChangedを監視
+                AddHandler CType(hControl, ComboBox).SelectedIndexChanged, AddressOf ChangedValue
+            End If
+        Next
     End Sub
 
     ''' <summary>

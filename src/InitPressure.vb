@@ -218,7 +218,7 @@ Public Class InitPressure
 
             If (btnSetPressureWidth.Enabled = True) Then
 
-                _gPressureDiff = CInt(gPressureNowAD - gPressureNutoralAD)
+                _gPressureDiff = gPressureNowAD - gPressureNutoralAD
 
                 ' Widths are kept as positive sizes: with neutral 500, a reading of 380 stores 120
                 ' on the low side. A reading equal to the neutral changes neither side.

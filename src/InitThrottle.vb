@@ -29,11 +29,9 @@ Public Class InitThrottle
   ''' </summary>
   Function GetThrttleNowMV() As Integer
     ' The last byte is the low byte of the sum of the first five: 0x30+0+0+0+0 = 0x30.
-    Dim bytSend() As Byte = New Byte(5) {&H30, 0S, 0S, 0S, 0S, &H30}
-    Dim bytRecieveOrg() As Byte = New Byte(100) {}
+    Dim bytSend() As Byte = New Byte(5) {&H30, 0, 0, 0, 0, &H30}
     Dim bytRecieve() As Byte = New Byte(10) {}
     Dim CRC_Data As Integer = 0
-    Dim RecLength As Integer = 0
     Dim buffRecData() As Byte = New Byte(100) {}
     Dim i As Integer
     Try
