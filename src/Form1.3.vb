@@ -658,8 +658,8 @@ Partial Public Class Form1
         ' The first save asks for a file name. If the dialog is cancelled, gFileName stays Nothing
         ' and nothing is written.
         If gFileName Is Nothing Then '未設定の時
-            gFileInfo = SaveFileDialog1.ShowDialog()
-            If gFileInfo = DialogResult.OK Then
+            gFileDialogResult = SaveFileDialog1.ShowDialog()
+            If gFileDialogResult = DialogResult.OK Then
                 gFileName = SaveFileDialog1.FileName
                 SaveConfig()
             End If
@@ -674,9 +674,9 @@ Partial Public Class Form1
 
         ' Save As always asks for a name, and on OK it replaces gFileName, so later overwrite
         ' saves go to the new file.
-        gFileInfo = SaveFileDialog1.ShowDialog()
+        gFileDialogResult = SaveFileDialog1.ShowDialog()
 
-        If gFileInfo = DialogResult.OK Then
+        If gFileDialogResult = DialogResult.OK Then
             gFileName = SaveFileDialog1.FileName
             SaveConfig()
         End If

@@ -133,8 +133,8 @@ Partial Public Class Form1
     End Function
 
     Private Sub 設定を開くOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 設定を開くOToolStripMenuItem.Click
-        gFileInfo = OpenFileDialog1.ShowDialog()
-        If gFileInfo = Windows.Forms.DialogResult.OK Then
+        gFileDialogResult = OpenFileDialog1.ShowDialog()
+        If gFileDialogResult = Windows.Forms.DialogResult.OK Then
             Dim lastFileName As String = gFileName
             gFileName = OpenFileDialog1.FileName
             EnableAllItems()

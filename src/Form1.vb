@@ -18,7 +18,7 @@ Partial Public Class Form1
 
     Private gPortList() As String
     Private gFileName As String
-    Private gFileInfo As DialogResult
+    Private gFileDialogResult As DialogResult
 
     ''１つ前の値
 
