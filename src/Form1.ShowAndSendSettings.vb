@@ -174,8 +174,8 @@ Partial Public Class Form1
         Dim arSend(5) As Byte '送信用 5byteコマンド
         ' This buffer is handed to each exchange, but its contents are not read in this method.
         Dim arRecv(100) As Byte '受信ダミー呼び出し用
-        ' A 10 ms pause after each frame. A full firmware-15 send
-        ' makes up to 18 pauses, about 180 ms in total.
+        ' A 10 ms pause after each frame. A full firmware-15 send makes up to 18 pauses, about
+        ' 180 ms in total.
         Dim loopWaitms As Integer = 10 '内部通信確認(local)
 
         Cursor.Current = Cursors.WaitCursor

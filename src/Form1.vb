@@ -130,8 +130,7 @@ Partial Public Class Form1
         Dim strVer As String
         Dim TargetOSVer As String
 
-        ' Major version 5 covers Windows 2000/XP/Server 2003. The form grows by 10 in width and 20
-        ' in height.
+        ' Major version 5 covers Windows 2000/XP/Server 2003.
         If System.Environment.OSVersion.Version.Major = 5 Then
             '' OS がXPの場合はサイズ不足分を追加する
             Me.Width = Me.Width + 10
